@@ -112,4 +112,20 @@ Public Class HANSTests
                      Assert.Equal(Stopped, Read("Ready"))
                  End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheLinkOpensTheVendorAddressInIexplore()
+        Directory.CreateDirectory(Store)
+        Dim Browser As String = Path.Combine(Store, "IEXPLORE.EXE"), Opened As String = Path.Combine(Store, "opened")
+        File.WriteAllText(Browser, "#!/bin/sh" & vbLf & "printf %s ""$1"" > """ & Opened & """" & vbLf)
+        Process.Start("chmod", "+x " & Browser).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Store & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        WithHans(Sub(Hans)
+                     Dim Link As ToolStripLabel = CType(Hans.Controls("StatusStrip1"), StatusStrip).Items("ToolStripStatusLabel2")
+                     Link.PerformClick()
+                     WaitFor(Function() File.Exists(Opened) AndAlso File.ReadAllText(Opened) <> "")
+                     Assert.Equal("http://www.vendor.example", File.ReadAllText(Opened))
+                     Assert.True(Link.LinkVisited)
+                 End Sub)
+    End Sub
 End Class
