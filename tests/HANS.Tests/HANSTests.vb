@@ -1,6 +1,6 @@
 ''' <summary>
-''' Runs the real HANS form on a thread of its own, as the program does, with the beWISE store in a
-''' fresh folder, and plays KARL by writing that folder's files from outside the form.
+''' Runs the real HANS form on a UI thread, as the program does, with the beWISE store in a fresh
+''' folder, and plays KARL by writing that folder's files from outside the form.
 ''' </summary>
 Public Class HANSTests
     Private ReadOnly Store As String = Path.Combine(Path.GetTempPath(), "hans-tests-" & Guid.NewGuid().ToString("N"))
