@@ -14,7 +14,7 @@ Public Class HANS
     Private AllReadings As obj_LIST
     Private WithEvents KarlSays As var_STRING
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub HANS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Randomize() : PopulateToolStrip()
 
         KarlSays = Create.New_var_STRING("KARLtoHANS")
