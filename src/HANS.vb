@@ -76,7 +76,7 @@ Public Class HANS
 
     Private Sub PopulateToolStrip()
         ToolStripStatusLabel1.Text = "Version " & My.Application.Info.Version.ToString & " "
-        ToolStripStatusLabel3.Text = My.Application.Info.Copyright.ToString & " " & My.Application.Info.CompanyName.ToString & "   "
+        ToolStripStatusLabel3.Text = My.Application.Info.Copyright & " " & My.Application.Info.CompanyName & "   "
 
         ToolStripStatusLabel2.IsLink = True
         ToolStripStatusLabel2.LinkBehavior = LinkBehavior.AlwaysUnderline
